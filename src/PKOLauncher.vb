@@ -36,10 +36,7 @@ Public Class PKOLauncher
     ''' With no control box, this button is the form's only close path.
     ''' </summary>
     Private Sub exitprog_Click(sender As Object, e As EventArgs) Handles exitprog.Click
-        Dim r As Integer
-
-        r = MsgBox("Вы действительно хотите выйти?", CType(MsgBoxStyle.YesNo, MsgBoxStyle))
-        If r = MsgBoxResult.Yes Then
+        If MsgBox("Вы действительно хотите выйти?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             Me.Close()
 
         End If
